@@ -1,0 +1,7 @@
+Module RMPVar
+    ''' <summary>
+    ''' Module-level, so one value is shared by every caller.
+    ''' </summary>
+    Public SettingsFile As String = ""
+
+End Module
