@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On
 
 Imports System.Text
-Imports LibLorbetoWin.Globals
+Imports LibSpacejockWin.Globals
 
 Public Class clsEvent
 
@@ -427,12 +427,12 @@ Public Class clsEvent
         Dim m As Integer
         Dim t As Double
 
-        t = Timer
+        t = DateAndTime.Timer
         Try
             With Me
 
                 'if not first day of month then set it to
-                If Day(vStartingDate) <> 1 Then
+                If DateAndTime.Day(vStartingDate) <> 1 Then
                     ' Counting always starts from the 1st, whatever day of the month is passed
                     ' in.
                     vStartingDate = DateSerial(Year(vStartingDate), Month(vStartingDate), 1)
@@ -648,7 +648,7 @@ Class clsCategories
     ''' saved or searched.
     ''' </summary>
     Private mvarCat(RMPLibrary.Constants.cMaxLayers) As String
-    Default Public Property Category(Index As Integer) As String
+    Default Public Property Item(Index As Integer) As String
 
         Get
             ' Index n reads slot n - 1, and 0 is read as 1. Any index above cMaxLayers maps to
@@ -658,7 +658,7 @@ Class clsCategories
             ElseIf Index >= mvarCat.Length Then
                 Index = mvarCat.Length - 1
             End If
-            Category = mvarCat(Index - 1)
+            Item = mvarCat(Index - 1)
         End Get
         Set(ByVal value As String)
             If Index = 0 Then

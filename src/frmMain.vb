@@ -521,6 +521,8 @@ ErrorHandler:
 		CheckReg()
 		UpdateWindowTitle()
 		
+		' Category names saved from anywhere reach the host's settings file.
+		AddHandler Categories.SaveSettings, AddressOf SaveSettingsEvent
 		cLog.AddAction("Copying layer names into main form")
 		LayersToForm()
 		FillCategories()
@@ -528,7 +530,7 @@ ErrorHandler:
 		' Assign the ListView to the column sorter:
 		ListEvents.ListViewItemSorter = lvwColumnSorter
 		
-		CurrentDay = Day(Now)
+		CurrentDay = DateAndTime.Day(Now)
 		cLog.AddAction("Filling events")
 		FillEvents()
 		' The window and column layout is read after the first fill, so saved column widths apply
@@ -753,7 +755,7 @@ ErrorHandler:
 		
 		' The day is compared by day-of-month. When it differs, every alarm may sound again today
 		' and the list is rebuilt with fresh days-left values.
-		If CurrentDay <> Day(Now.Date) Then
+		If CurrentDay <> DateAndTime.Day(Now.Date) Then
 			For	Each ThisEvent As clsEvent In DBEvents.AllEvents
 				ThisEvent.AlarmSounded = False
 			Next ThisEvent
@@ -761,7 +763,7 @@ ErrorHandler:
 				ThisEvent.AlarmSounded = False
 			Next ThisEvent
 			
-			CurrentDay = Day(Now.Date)
+			CurrentDay = DateAndTime.Day(Now.Date)
 			Reminder.DisplayReminders()
 			FillEvents(CurrentCategory)
 		Else

@@ -1,10 +1,10 @@
 Option Strict Off
 Option Explicit On
 Imports Microsoft.VisualBasic
-Imports LibLorbetoWin
-Imports LibLorbetoWin.cSubs
-Imports LibLorbetoWin.Globals.modGlobals
-Imports LibLorbeto.Globals.modGlobals
+Imports LibSpacejockWin
+Imports LibSpacejockWin.cSubs
+Imports LibSpacejockWin.Globals.modGlobals
+Imports LibSpacejock.Globals.modGlobals
 
 Friend Class frmMonthView
 	Inherits System.Windows.Forms.Form

@@ -165,4 +165,38 @@ End Module
         RecurringDaily = 5
     End Enum
 
+    ''' <summary>
+    ''' Which occurrence of a weekday in the month; frmEvent stores the list index + 1.
+    ''' </summary>
+    Public Enum eDayCountNumbers
+        First = 1
+        Second = 2
+        Third = 3
+        Fourth = 4
+        Last = 5
+    End Enum
+
+    ''' <summary>
+    ''' Any means every month.
+    ''' </summary>
+    Public Enum eMonthNumbers
+        Any = 0
+        January = 1
+        February = 2
+        March = 3
+        April = 4
+        May = 5
+        June = 6
+        July = 7
+        August = 8
+        September = 9
+        October = 10
+        November = 11
+        December = 12
+    End Enum
+
+    Public Module Constants
+        Public Const cMaxLayers As Integer = 20
+    End Module
+
 #End Region

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmAlarm
+Partial Class frmReminder
 #Region "Windows Form Designer generated code "
 	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
 		MyBase.New()
@@ -64,7 +64,7 @@ Partial Class frmAlarm
         Me.lbl_reminder.Size = New System.Drawing.Size(457, 105)
         Me.lbl_reminder.TabIndex = 0
         '
-        'frmAlarm
+        'frmReminder
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -80,7 +80,7 @@ Partial Class frmAlarm
         Me.Location = New System.Drawing.Point(86, 192)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmAlarm"
+        Me.Name = "frmReminder"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
