@@ -108,7 +108,7 @@ Public Class clsComponent
 
                         If AddEmail <> "" Then
                             If Not .MailSent Then
-                                RaiseEvent MailEvent(AddEmail, "RMP Alert - " & .Desc, TodaysEvents(TodaysEvents.Count))
+                                RaiseEvent MailEvent(AddEmail, "RMP Alert - " & .Desc, .Desc)
                                 ' The flag stops a repeat mail on later rescans for as long as it
                                 ' stays set on this event.
                                 .MailSent = True

@@ -282,10 +282,9 @@ Public Class clsEvent
                             workingMonth = OnOrAfterThisDate.Month
                             Do
 
-                                ' New Date throws if DayOfMonth does not exist in that month,
-                                ' for example 31 in April. The exception is logged and
-                                ' rethrown by the Catch below.
-                                WorkingDate = New Date(workingYear, workingMonth, .DayOfMonth)
+                                ' A DayOfMonth past the end of the month, for example 31 in
+                                ' April, gives the last day of that month.
+                                WorkingDate = New Date(workingYear, workingMonth, Math.Min(.DayOfMonth, Date.DaysInMonth(workingYear, workingMonth)))
 
                                 ' Equality counts as a match, so a date equal to
                                 ' OnOrAfterThisDate is returned. If OnOrAfterThisDate carries
@@ -305,7 +304,7 @@ Public Class clsEvent
                             ' is on or after the base date.
                             Do
 
-                                WorkingDate = New Date(workingYear, workingMonth, .DayOfMonth)
+                                WorkingDate = New Date(workingYear, workingMonth, Math.Min(.DayOfMonth, Date.DaysInMonth(workingYear, workingMonth)))
                                 If WorkingDate >= OnOrAfterThisDate Then Exit Do
                                 'increment year only
                                 workingYear += 1

@@ -435,8 +435,9 @@ errHand:
 
                 EventData.DayOfMonth = txtDayOfMonth.Text
                 ' lstMonthNames lists the twelve months and then "Every Month". January is stored
-                ' as 1 and "Every Month" as 13.
+                ' as 1 and "Every Month" as eMonthNumbers.Any.
                 EventData.MonthNumber = lstMonthNames.SelectedIndex + 1
+                If EventData.MonthNumber = 13 Then EventData.MonthNumber = eMonthNumbers.Any
 
             Case eRecurrenceType.Daily
                 Dim daytickbin As Integer
@@ -597,6 +598,7 @@ errHand:
             Case eRecurrenceType.NormalMonthly
                 txtDayOfMonth.Text = EventData.DayOfMonth
                 lstMonthNames.SelectedIndex = EventData.MonthNumber - 1
+                If EventData.MonthNumber = eMonthNumbers.Any Then lstMonthNames.SelectedIndex = 12
 
             Case eRecurrenceType.Daily
                 Dim i As Integer

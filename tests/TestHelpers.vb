@@ -1,0 +1,108 @@
+Imports System.Collections.Concurrent
+Imports System.Threading
+Imports LibSpacejockWin.Globals
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs each test on one UI thread, starts the library on a new data folder as the start program
+''' does, and answers the dialogs that open meanwhile.
+''' </summary>
+Friend Module TestHelpers
+    Private ReadOnly Jobs As New BlockingCollection(Of Action)
+    Private ReadOnly Worker As Thread = StartWorker()
+
+    Private Function StartWorker() As Thread
+        Dim UIThread As New Thread(Sub()
+                                       For Each Job In Jobs.GetConsumingEnumerable()
+                                           Job()
+                                       Next
+                                   End Sub) With {.IsBackground = True}
+        UIThread.SetApartmentState(ApartmentState.STA)
+        UIThread.Start()
+        Return UIThread
+    End Function
+
+    ''' <summary>
+    ''' Runs Body on the UI thread and closes every form it left open.
+    ''' </summary>
+    Sub OnUI(Body As Action)
+        Dim Failure As Exception = Nothing
+        Using Done As New ManualResetEventSlim
+            Jobs.Add(Sub()
+                         Try
+                             Body()
+                         Catch ex As Exception
+                             Failure = ex
+                         Finally
+                             For Each Open In Application.OpenForms.Cast(Of Form).ToList()
+                                 Open.Dispose()
+                             Next
+                             Done.Set()
+                         End Try
+                     End Sub)
+            Done.Wait()
+        End Using
+        If Failure IsNot Nothing Then Throw New Exception(Failure.ToString())
+    End Sub
+
+    ''' <summary>
+    ''' A new data folder and a first run of clsComponent on it, settings kept in Rmp.ini there.
+    ''' </summary>
+    Function StartOn(Optional EventsXml As String = Nothing, Optional Folder As String = Nothing) As clsComponent
+        If Folder Is Nothing Then Folder = NewFolder()
+        If EventsXml IsNot Nothing Then File.WriteAllText(Path.Combine(Folder, "Events.xml"), EventsXml)
+        Dim SettingsFile As String = Path.Combine(Folder, "Rmp.ini")
+        cSettings.LoadSettings(SettingsFile)
+        Dim Component As New clsComponent
+        Component.Startup(Folder, False, SettingsFile)
+        Return Component
+    End Function
+
+    Function NewFolder() As String
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "rmptest", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Return Folder
+    End Function
+
+    ''' <summary>
+    ''' Runs Body while each dialog that opens is handed to Respond once; message boxes are
+    ''' answered with their first button (Yes or OK) and their text kept in Messages.
+    ''' </summary>
+    Function WithDialogs(Body As Action, Optional Respond As Action(Of Form) = Nothing) As List(Of String)
+        Dim Messages As New List(Of String)
+        Dim Seen As New HashSet(Of Form)
+        Dim Poll As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Poll.Tick, Sub()
+                                  For Each Dialog In Application.OpenForms.Cast(Of Form).ToList()
+                                      If Dialog.Visible AndAlso Dialog.Modal AndAlso Seen.Add(Dialog) Then
+                                          If Dialog.GetType().Name = "MessageBoxForm" Then
+                                              Messages.Add(CStr(Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog)))
+                                              Dialog.DialogResult = If(Messages.Last.EndsWith("?"), DialogResult.Yes, DialogResult.OK)
+                                          ElseIf Respond IsNot Nothing Then
+                                              Respond(Dialog)
+                                          End If
+                                      End If
+                                  Next
+                              End Sub
+        Poll.Start()
+        Try
+            Body()
+        Finally
+            Poll.Dispose()
+        End Try
+        Return Messages
+    End Function
+
+    Function MainWindow() As frmMain
+        Return Application.OpenForms.OfType(Of frmMain)().Single()
+    End Function
+
+    ''' <summary>
+    ''' One event as it stands in Events.xml.
+    ''' </summary>
+    Function EventXml(IDCode As String, Desc As String, DueDate As Date, Optional Extra As String = "") As String
+        Return "<RMP2><EVENT><IDCode>" & IDCode & "</IDCode><Desc>" & Desc & "</Desc><DueDate>" & DueDate.ToString("yyyy-MM-dd HH:mm:ss") &
+               "</DueDate><Category>1</Category><LastsDays>1</LastsDays>" & Extra & "</EVENT></RMP2>" & vbNewLine
+    End Function
+End Module
