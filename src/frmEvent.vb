@@ -261,8 +261,9 @@ errHand:
 
     Private Sub frmEvent_FormClosing(eventSender As System.Object, eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         cSettingsW.StoreWindowSettings("RmpEvent", Me)
-        ' Closing from the title bar counts as cancel, whatever SaveData held before.
-        If eventArgs.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
+        ' Closing from the title bar counts as cancel, whatever SaveData held before. Save and
+        ' Cancel hide the form first, and the closing that follows (Mono raises one) keeps SaveData.
+        If eventArgs.CloseReason = System.Windows.Forms.CloseReason.UserClosing And Me.Visible Then
             SaveData = False
         End If
 

@@ -35,7 +35,7 @@ Friend Module TestHelpers
                          Catch ex As Exception
                              Failure = ex
                          Finally
-                             For Each Open In Application.OpenForms.Cast(Of Form).ToList()
+                             For Each Open In Application.OpenForms.Cast(Of Form).Where(Function(Window) Not Window.IsDisposed).ToList()
                                  Open.Dispose()
                              Next
                              Done.Set()
@@ -72,15 +72,25 @@ Friend Module TestHelpers
     Function WithDialogs(Body As Action, Optional Respond As Action(Of Form) = Nothing) As List(Of String)
         Dim Messages As New List(Of String)
         Dim Seen As New HashSet(Of Form)
+        Dim Failure As Exception = Nothing
         Dim Poll As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Poll.Tick, Sub()
                                   For Each Dialog In Application.OpenForms.Cast(Of Form).ToList()
-                                      If Dialog.Visible AndAlso Dialog.Modal AndAlso Seen.Add(Dialog) Then
+                                      If Not Dialog.IsDisposed AndAlso Dialog.Visible AndAlso Dialog.Modal AndAlso Seen.Add(Dialog) Then
                                           If Dialog.GetType().Name = "MessageBoxForm" Then
                                               Messages.Add(CStr(Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog)))
                                               Dialog.DialogResult = If(Messages.Last.EndsWith("?"), DialogResult.Yes, DialogResult.OK)
                                           ElseIf Respond IsNot Nothing Then
-                                              Respond(Dialog)
+                                              ' Posted, not called: Mono fires no tick while this one runs,
+                                              ' and the response may open a message box of its own.
+                                              Dialog.BeginInvoke(Sub()
+                                                                     Try
+                                                                         Respond(Dialog)
+                                                                     Catch ex As Exception
+                                                                         Failure = ex
+                                                                         Dialog.Close()
+                                                                     End Try
+                                                                 End Sub)
                                           End If
                                       End If
                                   Next
@@ -91,7 +101,36 @@ Friend Module TestHelpers
         Finally
             Poll.Dispose()
         End Try
+        If Failure IsNot Nothing Then Throw Failure
         Return Messages
+    End Function
+
+    ''' <summary>
+    ''' Types Text into a prompt or file dialog and presses its OK or Open button.
+    ''' </summary>
+    Sub Answer(Dialog As Form, Text As String)
+        Inside(Dialog).First(Function(Box) TypeOf Box Is TextBox OrElse
+                                 (TypeOf Box Is ComboBox AndAlso DirectCast(Box, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)).Text = Text
+        Inside(Dialog).OfType(Of Button).First(Function(Button) Button.Text = "OK" OrElse Button.Text = "Open").PerformClick()
+    End Sub
+
+    Function Inside(Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control).SelectMany(Function(Child) {Child}.Concat(Inside(Child)))
+    End Function
+
+    ''' <summary>
+    ''' Selects and focuses the first row whose event text starts with Desc.
+    ''' </summary>
+    Function SelectRow(Main As frmMain, Desc As String, Optional AddToSelection As Boolean = False) As ListViewItem
+        If Not AddToSelection Then Main.ListEvents.SelectedItems.Clear()
+        Dim Row As ListViewItem = Main.ListEvents.Items.Cast(Of ListViewItem).First(Function(Item) Item.SubItems(4).Text.StartsWith(Desc))
+        Row.Selected = True
+        Main.ListEvents.FocusedItem = Row
+        Return Row
+    End Function
+
+    Function Rows(Main As frmMain) As List(Of String)
+        Return Main.ListEvents.Items.Cast(Of ListViewItem).Select(Function(Item) Item.SubItems(4).Text).ToList()
     End Function
 
     Function MainWindow() As frmMain
@@ -101,8 +140,19 @@ Friend Module TestHelpers
     ''' <summary>
     ''' One event as it stands in Events.xml.
     ''' </summary>
+    Function Stamp(Value As Date) As String
+        Return Value.ToString("yyyy-MM-dd HH:mm:ss")
+    End Function
+
+    ''' <summary>
+    ''' Calls a protected On... method, as a click, key or tick would.
+    ''' </summary>
+    Sub Raise(Target As Object, OnMethod As String, Args As EventArgs)
+        Target.GetType().GetMethod(OnMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {Args.GetType()}, Nothing).Invoke(Target, {Args})
+    End Sub
+
     Function EventXml(IDCode As String, Desc As String, DueDate As Date, Optional Extra As String = "") As String
         Return "<RMP2><EVENT><IDCode>" & IDCode & "</IDCode><Desc>" & Desc & "</Desc><DueDate>" & DueDate.ToString("yyyy-MM-dd HH:mm:ss") &
-               "</DueDate><Category>1</Category><LastsDays>1</LastsDays>" & Extra & "</EVENT></RMP2>" & vbNewLine
+               "</DueDate><Category>1</Category><LastsDays>1</LastsDays>" & Extra & "<WeekDays>254</WeekDays></EVENT></RMP2>" & vbNewLine
     End Function
 End Module
