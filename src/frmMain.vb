@@ -303,6 +303,7 @@ ErrorHandler:
 				End If
 			End If
 		Next z
+		SaveDatabase()
 		ShowSharedOnly = False
 		FillEvents(CurrentCategory)
 		Exit Sub
@@ -392,6 +393,8 @@ ErrorHandler:
 		frmEVH.ShowDialog()
 		Categories.LoadCategories()
 		LayersToForm()
+		FillCategories()
+		FillEvents(CurrentCategory)
 		Exit Sub
 ErrorHandler: 
 		cLog.AddAction(Err.Description, System.Reflection.MethodInfo.GetCurrentMethod)

@@ -59,6 +59,15 @@ Friend Module TestHelpers
         Return Component
     End Function
 
+    ''' <summary>
+    ''' A data folder whose settings say networked, with this owner and shared folder.
+    ''' </summary>
+    Function NetworkedFolder(Owner As String, SharedFolder As String) As String
+        Dim Folder As String = NewFolder()
+        File.WriteAllText(Path.Combine(Folder, "Rmp.ini"), "Owner=" & Owner & vbNewLine & "Networked=True" & vbNewLine & "SharedDataPath=" & SharedFolder & "/")
+        Return Folder
+    End Function
+
     Function NewFolder() As String
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "rmptest", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Folder)
@@ -153,6 +162,6 @@ Friend Module TestHelpers
 
     Function EventXml(IDCode As String, Desc As String, DueDate As Date, Optional Extra As String = "") As String
         Return "<RMP2><EVENT><IDCode>" & IDCode & "</IDCode><Desc>" & Desc & "</Desc><DueDate>" & DueDate.ToString("yyyy-MM-dd HH:mm:ss") &
-               "</DueDate><Category>1</Category><LastsDays>1</LastsDays>" & Extra & "<WeekDays>254</WeekDays></EVENT></RMP2>" & vbNewLine
+               "</DueDate>" & Extra & "<Category>1</Category><LastsDays>1</LastsDays><WeekDays>254</WeekDays></EVENT></RMP2>" & vbNewLine
     End Function
 End Module
