@@ -573,8 +573,9 @@ ErrorHandler:
 
     Private Sub frmMonthView_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A close by the user is cancelled and the form is only hidden, so the same instance can
-        ' be shown again. Other close reasons go through normally.
-        If e.CloseReason = CloseReason.UserClosing Then
+        ' be shown again. Other close reasons go through normally, and so does the closing that
+        ' follows a hide (Mono raises one), or the dialog would never end.
+        If e.CloseReason = CloseReason.UserClosing And Me.Visible Then
             e.Cancel = True
             ExitForm()
         End If
@@ -681,7 +682,7 @@ ErrorHandler:
 
     ''' <summary>
     ''' Returns DueDate unchanged when DueDate is already on or after AfterDate, and also when the
-    ''' event is not recurring. Otherwise it asks GetNextduedateAfter for AfterDate plus one day. It
+    ''' event is not recurring. Otherwise it asks GetNextduedateAfter for AfterDate itself. It
     ''' stops after 5000 tries and returns the last value, or returns DueDate if an exception is
     ''' thrown.
     ''' </summary>
@@ -702,7 +703,7 @@ ErrorHandler:
         Try
             If cEvent.Recurring Then
                 Do Until thisdate >= AfterDate
-                    thisdate = AfterDate.AddDays(1)
+                    thisdate = AfterDate
 
                     thisdate = cEvent.GetNextduedateAfter(thisdate)
 

@@ -81,11 +81,13 @@ Friend Module TestHelpers
     Function WithDialogs(Body As Action, Optional Respond As Action(Of Form) = Nothing) As List(Of String)
         Dim Messages As New List(Of String)
         Dim Seen As New HashSet(Of Form)
+        Dim Showing As New HashSet(Of Form)
         Dim Failure As Exception = Nothing
         Dim Poll As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Poll.Tick, Sub()
                                   For Each Dialog In Application.OpenForms.Cast(Of Form).ToList()
-                                      If Not Dialog.IsDisposed AndAlso Dialog.Visible AndAlso Dialog.Modal AndAlso Seen.Add(Dialog) Then
+                                      ' A dialog is answered on the tick after it is first seen, once Mono has finished showing it.
+                                      If Not Dialog.IsDisposed AndAlso Dialog.Visible AndAlso Dialog.Modal AndAlso Not Showing.Add(Dialog) AndAlso Seen.Add(Dialog) Then
                                           If Dialog.GetType().Name = "MessageBoxForm" Then
                                               Messages.Add(CStr(Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog)))
                                               Dialog.DialogResult = If(Messages.Last.EndsWith("?"), DialogResult.Yes, DialogResult.OK)
