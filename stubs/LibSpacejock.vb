@@ -385,6 +385,7 @@ Namespace LibSpacejock.SJFile
         ''' Opens a file, folder or address with the program the system has for it.
         ''' </summary>
         Public Sub RunFile(Filename As String)
+            cLog.AddAction("Opening " & Filename)
             Try
                 Process.Start(New ProcessStartInfo(Filename) With {.UseShellExecute = True})
             Catch ex As Exception
