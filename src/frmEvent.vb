@@ -96,6 +96,8 @@ errHandler:
         ' The form is hidden, not closed, so it and EventData are still there for the caller to
         ' read.
         Me.Hide()
+        ' Ending the dialog this way also re-enables the windows it disabled, which Mono leaves off after a hide alone.
+        Me.DialogResult = DialogResult.Cancel
         System.Windows.Forms.Application.DoEvents()
     End Sub
 
@@ -139,6 +141,7 @@ errHand:
             SaveData = True
             'Finish up, we don't need to show this form anymore
             Me.Hide()
+            Me.DialogResult = DialogResult.OK
             System.Windows.Forms.Application.DoEvents()
         Else
             cLog.AddAction("Error saving data!")

@@ -56,6 +56,7 @@ Public Class CalendarTests
                                  Assert.StartsWith(Format(Today, "MMMM yyyy"), View.Text)
                                  View.cmdExit.PerformClick()
                              End Sub)
+                 Assert.True(MainWindow().Enabled)
              End Sub)
     End Sub
 

@@ -24,7 +24,7 @@ Public Class ComponentTests
                                          EventXml("2", "In three", Today.AddDays(3), "<DaysWarning>3</DaysWarning>") &
                                          EventXml("3", "In four", Today.AddDays(4), "<DaysWarning>3</DaysWarning>") &
                                          EventXml("4", "Tomorrow unwarned", Today.AddDays(1)))
-                 Dim Todays, Upcoming, All As Collection
+                 Dim Todays As Collection = Nothing, Upcoming As Collection = Nothing, All As Collection = Nothing
                  Dim Mails As New List(Of String)
                  AddHandler Component.TodaysEvents, Sub(Events) Todays = Events
                  AddHandler Component.UpcomingEvents, Sub(Events) Upcoming = Events

@@ -86,6 +86,7 @@ Public Class MainWindowTests
                                  Form.chkMakeNoise.Checked = True
                                  Form.cmdSave.PerformClick()
                              End Sub)
+                 Assert.True(Main.Enabled)
                  Dim Added As clsEvent = DBEvents.AllEvents(1)
                  Dim Expected As New Date(Today.Year, Today.Month, 20)
                  If Expected < Today Then Expected = Expected.AddMonths(1)

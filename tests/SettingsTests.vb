@@ -47,6 +47,7 @@ Public Class SettingsTests
                                  Options.cmdSave.PerformClick()
                              End Sub)
                  Assert.True(Saved)
+                 Assert.True(Main.Enabled)
                  Assert.Equal({"ann", "True", SharedFolder & "/", NewData, Wav, "False", "True"},
                               {"Owner", "Networked", "SharedDataPath", "DataPath", "WavFile", "NoSounds", "SilentStart"}.Select(Function(Key) cSettings.sGet(Key, "")))
                  Assert.Contains("<Owner>ann</Owner>", File.ReadAllText(Path.Combine(OldFolder, "Events.xml")))
