@@ -35,7 +35,8 @@ Module Program
     Private Sub Component_ShutDownRMP() Handles Component.ShutDownRMP
         Component.ShutDown()
         cSettings.SaveSettings(SettingsFile)
-        Application.Exit()
+        ' ExitThread, not Exit: the task window cancels every close, and with it an Exit.
+        Application.ExitThread()
     End Sub
 
     Private Sub Component_MailEvent(ByVal ToAddr As String, ByVal Subject As String, ByVal MessageText As String) Handles Component.MailEvent

@@ -57,6 +57,7 @@ Module modRMPSubs
         ' file.
         DBShared.Clear()
         cFile.EraseFile(strSharedFile)
+        DBShared.SetDBFilename(strSharedFile)
 
         For intCounter = DBEvents.AllEvents.Count To 1 Step -1
             clsThisEvent = DBEvents.AllEvents(intCounter)

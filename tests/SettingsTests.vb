@@ -28,7 +28,7 @@ Public Class SettingsTests
                  Dim SharedFolder As String = SharedFolderOf("ann")
                  Dim Wav As String = Path.Combine(NewData, "bell.wav")
                  File.WriteAllText(Wav, "")
-                 File.WriteAllText(Path.Combine(NewData, "Events.xml"), EventXml("7", "Elsewhere", Today.AddDays(1)))
+                 File.WriteAllText(Path.Combine(NewData, "Events.xml"), EventXml("7", "Elsewhere", Today.AddDays(1), "<SharedEvent>True</SharedEvent>"))
                  Dim Component = StartOn(EventXml("1", "Mine", Today.AddDays(2)), OldFolder)
                  Dim Saved As Boolean
                  AddHandler Component.SaveSettings, Sub(File) Saved = True
@@ -52,6 +52,7 @@ Public Class SettingsTests
                               {"Owner", "Networked", "SharedDataPath", "DataPath", "WavFile", "NoSounds", "SilentStart"}.Select(Function(Key) cSettings.sGet(Key, "")))
                  Assert.Contains("<Owner>ann</Owner>", File.ReadAllText(Path.Combine(OldFolder, "Events.xml")))
                  Assert.Equal({"Elsewhere"}, Rows(Main))
+                 Assert.Contains("Elsewhere", File.ReadAllText(Path.Combine(SharedFolder, "Shared_ann.xml")))
                  Assert.Equal("ann", SelectRow(Main, "Elsewhere").SubItems(6).Text)
 
                  WithDialogs(Sub() Main.tsmSettings.PerformClick(),
