@@ -5,11 +5,6 @@ Imports LibSpacejockWin.Globals
 ''' The event list of the main window and the jobs its toolbar and menus offer.
 ''' </summary>
 Public Class MainWindowTests
-    Private Shared Function ShowMainOn(Optional EventsXml As String = Nothing, Optional Folder As String = Nothing) As frmMain
-        StartOn(EventsXml, Folder).ShowMain()
-        Return MainWindow()
-    End Function
-
     Private Shared Function Columns(Row As ListViewItem) As String()
         Return Row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(Cell) Cell.Text).ToArray()
     End Function
@@ -22,8 +17,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ListShowsColumnsTypesColoursAndFilters()
         OnUI(Sub()
-                 Dim SharedFolder As String = NewFolder()
-                 File.WriteAllText(Path.Combine(SharedFolder, "RMPShared.ini"), "ann" & vbCrLf & "bob" & vbCrLf)
+                 Dim SharedFolder As String = SharedFolderOf("ann", "bob")
                  File.WriteAllText(Path.Combine(SharedFolder, "Shared_bob.xml"), EventXml("9", "Bob's party", Today.AddDays(5), "<Owner>bob</Owner><SharedEvent>True</SharedEvent>"))
                  Dim Folder As String = NetworkedFolder("ann", SharedFolder)
                  File.WriteAllText(Path.Combine(Folder, "Expired.xml"), EventXml("5", "Old", Today.AddDays(-9), "<Owner>ann</Owner>"))
@@ -194,8 +188,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ShareWithCopiesTheFocusedEventsSharingToTheSelectedOnes()
         OnUI(Sub()
-                 Dim SharedFolder As String = NewFolder()
-                 File.WriteAllText(Path.Combine(SharedFolder, "RMPShared.ini"), "ann" & vbCrLf & "bob" & vbCrLf)
+                 Dim SharedFolder As String = SharedFolderOf("ann", "bob")
                  Dim Main = ShowMainOn(EventXml("1", "First", Today.AddDays(1)) & EventXml("2", "Second", Today.AddDays(2)) & EventXml("3", "Private", Today.AddDays(3)),
                                        NetworkedFolder("ann", SharedFolder))
                  SelectRow(Main, "Second")

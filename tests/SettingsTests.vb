@@ -5,17 +5,6 @@ Imports LibSpacejockWin.Globals
 ''' Settings, sharing through the network folder, and the remaining menu jobs.
 ''' </summary>
 Public Class SettingsTests
-    Private Shared Function ShowMainOn(Optional EventsXml As String = Nothing, Optional Folder As String = Nothing) As frmMain
-        StartOn(EventsXml, Folder).ShowMain()
-        Return MainWindow()
-    End Function
-
-    Private Shared Function SharedFolderOf(ParamArray Users() As String) As String
-        Dim SharedFolder As String = NewFolder()
-        File.WriteAllText(Path.Combine(SharedFolder, "RMPShared.ini"), String.Join(vbCrLf, Users) & vbCrLf)
-        Return SharedFolder
-    End Function
-
     Private Shared Function SharedIni(Folder As String) As String
         Return File.ReadAllText(Path.Combine(Folder, "RMPShared.ini"))
     End Function

@@ -144,6 +144,20 @@ Friend Module TestHelpers
         Return Main.ListEvents.Items.Cast(Of ListViewItem).Select(Function(Item) Item.SubItems(4).Text).ToList()
     End Function
 
+    Function ShowMainOn(Optional EventsXml As String = Nothing, Optional Folder As String = Nothing) As frmMain
+        StartOn(EventsXml, Folder).ShowMain()
+        Return MainWindow()
+    End Function
+
+        ''' <summary>
+    ''' A shared folder whose user list holds these IDs.
+    ''' </summary>
+    Function SharedFolderOf(ParamArray Users() As String) As String
+        Dim SharedFolder As String = NewFolder()
+        File.WriteAllText(Path.Combine(SharedFolder, "RMPShared.ini"), String.Join(vbCrLf, Users) & vbCrLf)
+        Return SharedFolder
+    End Function
+
     Function MainWindow() As frmMain
         Return Application.OpenForms.OfType(Of frmMain)().Single()
     End Function
