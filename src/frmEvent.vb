@@ -96,7 +96,8 @@ errHandler:
         ' The form is hidden, not closed, so it and EventData are still there for the caller to
         ' read.
         Me.Hide()
-        ' Ending the dialog this way also re-enables the windows it disabled, which Mono leaves off after a hide alone.
+        ' Ending the dialog this way also re-enables the windows it disabled, which Mono
+        ' leaves off after a hide alone.
         Me.DialogResult = DialogResult.Cancel
         System.Windows.Forms.Application.DoEvents()
     End Sub

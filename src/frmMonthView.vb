@@ -676,7 +676,8 @@ ErrorHandler:
         ' The "Calendar" key must match the one read in frmMonthView_Load.
         cSettingsW.StoreWindowSettings("Calendar", Me)
         Me.Hide()
-        ' Ending the dialog this way also re-enables the windows it disabled, which Mono leaves off after a hide alone.
+        ' Ending the dialog this way also re-enables the windows it disabled, which Mono
+        ' leaves off after a hide alone.
         Me.DialogResult = DialogResult.Cancel
         Application.DoEvents()
     End Sub

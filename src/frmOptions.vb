@@ -12,7 +12,8 @@ Friend Class frmOptions
         Abort = True
         ' Hide rather than Close keeps the instance, and Abort, readable afterwards.
         Hide()
-        ' Ending the dialog this way also re-enables the windows it disabled, which Mono leaves off after a hide alone.
+        ' Ending the dialog this way also re-enables the windows it disabled, which Mono
+        ' leaves off after a hide alone.
         DialogResult = System.Windows.Forms.DialogResult.Cancel
         System.Windows.Forms.Application.DoEvents()
         Exit Sub
