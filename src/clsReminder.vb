@@ -46,6 +46,7 @@ Friend Class clsReminder
                         ' EventObject still holds the removed event, so it can be stored in the
                         ' expired database after it leaves AllEvents.
                         Call DBEvents.AllEvents.Remove(X)
+                        .ExpiredEvent = True
                         DBExpired.StoreRecord(EventObject, True)
                         AnyExpired = True
                     End If

@@ -13,7 +13,7 @@ Friend Class frmEditCategories
     Private WithEvents cmdCancel As New Button With {.Text = "&Cancel", .DialogResult = DialogResult.Cancel}
 
     Public Sub New()
-        Dim tlpCategories As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .AutoScroll = True}
+        Dim tlpCategories As New TableLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .ColumnCount = 2, .AutoScroll = True}
         Dim flpButtons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .AutoSize = True, .FlowDirection = FlowDirection.RightToLeft}
         Dim i As Integer
 

@@ -444,6 +444,7 @@ ErrorHandler:
 		If cSettings.sGet("Networked", False) Then
 			' The owner's shared file is cleared and written again from the local events, so
 			' nothing stays shared that is no longer marked shared.
+			DBShared.IsSharedDB = True
 			DBShared.WipeDiskFile()
 			CopyToShared()
 			DBShared.LoadMultiple(cFile.AddSlashIfMissing(cSettings.sGet("SharedDatapath", DataPath)) & "RMPShared.ini")

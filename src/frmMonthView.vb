@@ -128,16 +128,18 @@ ErrorHandler:
             Me.Text = Format(CurrentDate, "MMMM yyyy")
             If layer = 0 Then
                 Me.Text = Me.Text & " (All Events)"
+            ElseIf layer = 21 Then
+                Me.Text = Me.Text & " (Shared items)"
             Else
                 Me.Text = Me.Text & " (" & Trim(modRMP.Categories(layer)) & ")"
             End If
 
             For Each thisevent In AllNoSql
                 Try
-                    ' Layer 0 shows every event. Otherwise SelectedIndex is compared directly with
-                    ' Category, which relies on items 1 to 20 of cmbCategories being Categories(1)
-                    ' to Categories(20).
-                    If layer = 0 Or thisevent.Category = layer Or (layer = 0 And thisevent.SharedEvent = True) Then
+                    ' Layer 0 shows every event and layer 21 the shared ones. Otherwise
+                    ' SelectedIndex is compared directly with Category, which relies on items 1 to
+                    ' 20 of cmbCategories being Categories(1) to Categories(20).
+                    If layer = 0 Or thisevent.Category = layer Or (layer = 21 And thisevent.SharedEvent = True) Then
                         ' Set reminder days for actual due date
                         DateNext = thisevent.DueDate
                         If thisevent.Recurring Then

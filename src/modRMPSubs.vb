@@ -115,6 +115,7 @@ SubError:
         ' Searching from the day after the due date keeps the current due date from being chosen
         ' again.
         thisEvent.CalcNextAfterDate(thisEvent.DueDate.AddDays(1))
+        thisEvent.ExpiredEvent = False
 
         DBEvents.StoreRecord(thisEvent, False)
         SaveDatabase()

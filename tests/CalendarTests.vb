@@ -8,7 +8,7 @@ Public Class CalendarTests
     Private Const Events As String = "Events for February 2027"
 
     Private Shared Function February() As String
-        Return EventXml("1", "Dentist", #2/10/2027#) &
+        Return EventXml("1", "Dentist", #2/10/2027#, "<SharedEvent>True</SharedEvent>") &
                EventXml("2", "Gym", #2/1/2027#, "<Recurring>True</Recurring><RecurrenceType>3</RecurrenceType><Period>1</Period><StartDate>" & Stamp(#2/1/2027#) & "</StartDate><Category>2</Category>") &
                EventXml("3", "Walk", #2/1/2027#, "<Recurring>True</Recurring><RecurrenceType>5</RecurrenceType><Period>1</Period><StartDate>" & Stamp(#2/1/2027#) & "</StartDate><Category>2</Category>")
     End Function
@@ -46,6 +46,9 @@ Public Class CalendarTests
                                  View.cmbCategories.SelectedIndex = 1
                                  Assert.Equal("February 2027 (Layer 1)", View.Text)
                                  Assert.DoesNotContain("Gym", Box(View, 1).Text)
+                                 View.cmbCategories.SelectedIndex = 21
+                                 Assert.Equal("February 2027 (Shared items)", View.Text)
+                                 Assert.Equal("10" & vbCr & "Dentist" & vbCr, Box(View, 10).Text)
                                  View.cmd_nextmonth.PerformClick()
                                  View.cmd_nextyear.PerformClick()
                                  Assert.StartsWith("March 2028", View.Text)

@@ -47,6 +47,7 @@ Public Class ComponentTests
                  Component.RefreshDates()
                  Assert.Equal(Today.AddDays(4), DBEvents.ReadEvent("1").DueDate)
                  Assert.Null(DBEvents.ReadEvent("2"))
+                 Assert.True(DBExpired.AllEvents.Cast(Of clsEvent).Single().ExpiredEvent)
                  Assert.Contains("<Desc>Once</Desc>", File.ReadAllText(Path.Combine(DataPath, "Expired.xml")))
                  Assert.DoesNotContain("Once", File.ReadAllText(DBFilename))
 

@@ -142,6 +142,7 @@ Public Class MainWindowTests
                  Main.tsbPush.PerformClick()
                  Assert.Equal(Today, DBEvents.ReadEvent("5").DueDate)
                  Assert.Null(DBExpired.ReadEvent("5"))
+                 Assert.Equal("0000", SelectRow(Main, "Old weekly").Text)
              End Sub)
     End Sub
 
