@@ -576,10 +576,11 @@ ErrorHandler:
     Private Sub frmMonthView_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A close by the user is cancelled and the form is only hidden, so the same instance can
         ' be shown again. Other close reasons go through normally, and so does the closing that
-        ' follows a hide (Mono raises one), or the dialog would never end.
+        ' follows a hide (Mono raises one), or the dialog would never end. The hide is posted:
+        ' Mono keeps a dialog's loop running when it ends inside a cancelled close.
         If e.CloseReason = CloseReason.UserClosing And Me.Visible Then
             e.Cancel = True
-            ExitForm()
+            BeginInvoke(New MethodInvoker(AddressOf ExitForm))
         End If
 
     End Sub
