@@ -63,13 +63,14 @@ Namespace LibSpacejockWin
     Friend Module modPicker
         Friend Function Pick(Prompt As String, Picker As Control) As Boolean
             Using Dialog As New Form With {.Text = Prompt, .FormBorderStyle = FormBorderStyle.FixedDialog, .StartPosition = FormStartPosition.CenterScreen,
-                                            .MinimizeBox = False, .MaximizeBox = False, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink}
+                                            .MinimizeBox = False, .MaximizeBox = False}
                 Dim Buttons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .AutoSize = True}
                 Dim OK As New Button With {.Text = "OK", .DialogResult = DialogResult.OK}
                 Dim Cancel As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel}
                 Buttons.Controls.AddRange({OK, Cancel})
                 Picker.Dock = DockStyle.Top
                 Dialog.Controls.AddRange({Buttons, Picker})
+                Dialog.ClientSize = New Size(Math.Max(Picker.Width, Buttons.PreferredSize.Width), Picker.Height + Buttons.PreferredSize.Height)
                 Dialog.AcceptButton = OK
                 Dialog.CancelButton = Cancel
                 Return Dialog.ShowDialog() = DialogResult.OK
@@ -82,8 +83,9 @@ Namespace LibSpacejockWin
     ''' </summary>
     Public Class clsGetDate
         Public Function GetDate(Prompt As String, StartDate As Date) As Date
-            Dim Calendar As New MonthCalendar With {.MaxSelectionCount = 1, .SelectionStart = StartDate}
-            Return If(Pick(Prompt, Calendar), Calendar.SelectionStart.Date, Date.FromOADate(0))
+            ' Up and down arrows, not a drop-down: Mono's month calendar draws no days here.
+            Dim Picker As New DateTimePicker With {.Format = DateTimePickerFormat.Long, .ShowUpDown = True, .Width = 260, .Value = StartDate}
+            Return If(Pick(Prompt, Picker), Picker.Value.Date, Date.FromOADate(0))
         End Function
     End Class
 
@@ -104,10 +106,13 @@ Namespace LibSpacejockWin
         End Sub
     End Class
 
+    ''' <summary>
+    ''' The font the library's forms are designed in, so setting it leaves them at their size.
+    ''' </summary>
     Public Class clsUIFont
         Public ReadOnly Property UIFont As Font
             Get
-                Return SystemFonts.MessageBoxFont
+                Return New Font("Segoe UI", 10.0!)
             End Get
         End Property
     End Class

@@ -26,7 +26,7 @@ Public Class EventFormTests
                                    Form.cmdSave.PerformClick()
                                End Sub,
                                Sub(Picker)
-                                   Inside(Picker).OfType(Of MonthCalendar).Single().SetDate(#1/15/2027#)
+                                   Inside(Picker).OfType(Of DateTimePicker).Single().Value = #1/15/2027#
                                    Inside(Picker).OfType(Of Button).First(Function(Button) Button.Text = "OK").PerformClick()
                                End Sub)
         Assert.Equal(Not Form.SaveData, Form.Visible)
