@@ -22,9 +22,12 @@ Module Program
         ' A program, not a plug-in: the Register menu shows and the licence check applies.
         modRMP2Constants.RunningAsExe = True
         Component.EnableMail()
-        Component.Startup(DataFolder, True, SettingsFile)
+        ' The data folder chosen in Settings, once there is one; Rmp.ini stays in the argument folder.
+        Component.Startup(cSettings.sGet("DataPath", DataFolder), True, SettingsFile)
         Component.ShowReminders()
+        ' The main window's start-up work runs either way; a silent start leaves it in the tray.
         Component.ShowMain()
+        If cSettings.sGet("SilentStart", False) Then Component.HideMain()
         Application.Run()
     End Sub
 
