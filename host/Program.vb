@@ -38,7 +38,7 @@ Module Program
     Private Sub Component_ShutDownRMP() Handles Component.ShutDownRMP
         Component.ShutDown()
         cSettings.SaveSettings(SettingsFile)
-        ' ExitThread, not Exit: the task window cancels every close, and with it an Exit.
+        ' ExitThread ends the message loop that Main started.
         Application.ExitThread()
     End Sub
 

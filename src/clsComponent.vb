@@ -58,6 +58,7 @@ Public Class clsComponent
             StartComp(RuntimePath, WithSplash, strSettingsFile)
         Catch ex As Exception
             cLog.AddAction("Unable to start RMP component.")
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
         End Try
     End Sub
 
@@ -65,6 +66,7 @@ Public Class clsComponent
         Try
             Reminder.UpdateAllEvents()
         Catch ex As Exception
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
 
         End Try
     End Sub

@@ -33,6 +33,7 @@ Friend Class clsDbXml
 
     Private StoredFileDate As Date
     Private MultiMode As Boolean
+    Private mvarListFile As String
     Public Function DatabaseChanged() As Boolean
         Dim lNumberOfFiles As Integer
         Dim lIndex As Integer
@@ -76,7 +77,8 @@ Friend Class clsDbXml
     ''' </summary>
     Public Sub LoadDBIfChanged(ByVal vDBName As String)
         'now only used for remote database checking (ReadStaticData)
-        If DatabaseChanged() Then LoadDB(vDBName)
+        ' In multi mode every listed file is merged again, which also refreshes their dates.
+        If DatabaseChanged() Then If MultiMode Then LoadMultiple(mvarListFile) Else LoadDB(vDBName)
     End Sub
 
     ''' <summary>
@@ -192,8 +194,10 @@ Friend Class clsDbXml
                         End If
 
                         ' A duplicate IDCode raises an error here, and Resume Next skips it, so
-                        ' the first event loaded with a code wins. That includes codes repeated
-                        ' across files merged with NoClear.
+                        ' the first event loaded with a code wins within a file. In files merged
+                        ' with NoClear, a code already taken here or by an own event is replaced,
+                        ' so both events are kept and stay apart.
+                        If NoClear AndAlso (AllEvents.Contains(cEvent.IDCode) Or modRMP.DBEvents.AllEvents.Contains(cEvent.IDCode)) Then cEvent.IDCode = NewIDCode()
                         AllEvents.Add(cEvent, cEvent.IDCode)
                     End If
                 End If     'event imported anyway
@@ -222,9 +226,6 @@ UI_ErrorHandler:
         'empty the string to be saved
         sFile = New StringBuilder
 
-        'delete old file
-        cFile.EraseFile(mvarDBFilename)
-
         'write header to file
         sFile.AppendLine(XMLHeader)
 
@@ -232,6 +233,9 @@ UI_ErrorHandler:
         For Each cEvent In AllEvents
             sFile.AppendLine(cEvent.DataToXML())
         Next
+
+        'delete old file, only once every event is converted
+        cFile.EraseFile(mvarDBFilename)
 
         'write string to file
         'all events are converted to XML
@@ -252,8 +256,8 @@ UI_ErrorHandler:
         Exit Function
 
 UI_ErrorHandler:
+        ' A failed step ends the save, which returns False, before a partial file is written.
         cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
-        Resume Next
 
     End Function
 
@@ -497,6 +501,7 @@ UI_ErrorHandler:
         DBFilenames.Clear()
         DBFileDates.Clear()
         MultiMode = True
+        mvarListFile = ListFile
 
         'Clear event collection
         AllEvents.Clear()

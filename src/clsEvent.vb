@@ -51,9 +51,9 @@ Public Class clsEvent
 
     Public Function NameInShared(NameToLookFor As String) As Boolean
         Dim retval As Boolean
-        ' ShareNames is a list of CRLF-terminated names. A name matches only when followed by
-        ' CRLF, and case is ignored. If ShareNames is Nothing, InStr returns 0.
-        If InStr(1, ShareNames, NameToLookFor & vbCrLf, CompareMethod.Text) > 0 Then
+        ' ShareNames is a list of CRLF-terminated names. A name matches only as a whole line, so
+        ' the list is searched with a CRLF in front, and case is ignored.
+        If InStr(1, vbCrLf & ShareNames, vbCrLf & NameToLookFor & vbCrLf, CompareMethod.Text) > 0 Then
             retval = True
         Else
             retval = False

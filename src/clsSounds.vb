@@ -26,6 +26,10 @@ Friend Class clsSounds
         If IDPos = -1 Then
             'not found - add to end of file
             cFile.AppendToTextFile(EventWavsFilename(), IDCode & "," & WavFile, False)
+            ' The array follows the file: the new line goes before its empty last element, so
+            ' lookups find it and a later rewrite keeps it.
+            ReDim Preserve FileArray(UBound(FileArray) + 1)
+            FileArray(UBound(FileArray) - 1) = IDCode & "," & WavFile
         Else
             ' The entry keeps its position in the array, and the whole file is rewritten.
             FileArray(IDPos) = IDCode & "," & WavFile

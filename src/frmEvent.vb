@@ -289,7 +289,7 @@ errHand:
 
 
         'check data entry on the time and minute fields, if we are using them
-        If chkTimed.Enabled Then
+        If chkTimed.Checked Then
             txtTime.Text = Replace(txtTime.Text, ";", ":") 'trap common users who assume ; instead of :
             txtTime.Text = Trim(txtTime.Text)
             ' The time must be exactly five characters long with the colon third. "9:30" is
@@ -381,8 +381,9 @@ errHand:
         If chkTimed.Checked Then
             EventData.DueTime = TimeValue(txtTime.Text)
             EventData.MinutesWarning = txtMinutesWarning.Text
-            ' For example, a DueTime of 08:10 with 30 minutes warning gives an AlarmTime of 07:40.
-            EventData.AlarmTime = EventData.DueTime.Subtract(TimeSpan.FromMinutes(EventData.MinutesWarning))
+            ' For example, a DueTime of 08:10 with 30 minutes warning gives an AlarmTime of 07:40,
+            ' and 00:10 gives 23:40: the time of day wraps past midnight.
+            EventData.AlarmTime = Date.MinValue.AddMinutes((EventData.DueTime.TimeOfDay.TotalMinutes - EventData.MinutesWarning + 1440) Mod 1440)
             EventData.AlarmSet = True
         Else
             EventData.AlarmSet = False
@@ -760,9 +761,10 @@ errHand:
         Dim dtAlarmTime As Date
 
         ' This is the same subtraction as the saved AlarmTime, done on OLE Automation dates: 08:10
-        ' with 30 minutes warning shows 07:40. While txtTime still holds the "HH:mm" placeholder,
-        ' TimeValue raises and the handler blanks the label.
-        dtAlarmTime = Date.FromOADate(TimeValue(txtTime.Text).ToOADate() - TimeSerial(0, Val(txtMinutesWarning.Text), 0).ToOADate())
+        ' with 30 minutes warning shows 07:40. One day is added so that 00:10 shows the previous
+        ' evening's 23:40. While txtTime still holds the "HH:mm" placeholder, TimeValue raises and
+        ' the handler blanks the label.
+        dtAlarmTime = Date.FromOADate(TimeValue(txtTime.Text).ToOADate() - TimeSerial(0, Val(txtMinutesWarning.Text), 0).ToOADate() + 1)
 
         lblAlarmAdvice.Text = "(Alarm will sound at " & Format(dtAlarmTime, "HH:mm") & ")"
 

@@ -75,7 +75,7 @@ Partial Friend Class frmMain
 			' The earlier focus is restored by index, not by event. After a refill that index may
 			' point at a different event.
 			If CurrentItemNumber = -1 Then CurrentItemNumber = 0
-			If ListEvents.Items.Item(CurrentItemNumber) Is Nothing Then CurrentItemNumber = ListEvents.TopItem.Index
+			If CurrentItemNumber >= ListEvents.Items.Count Then CurrentItemNumber = ListEvents.TopItem.Index
 			ListEvents.Items.Item(CurrentItemNumber).Selected = True
 			ListEvents.FocusedItem = ListEvents.Items.Item(CurrentItemNumber)
 		End If

@@ -502,7 +502,7 @@ ErrorHandler:
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
         End Try
-
+        NormalMouse()
     End Sub
 
     Private Sub PrintEventList()

@@ -72,8 +72,13 @@ Err_Handler:
 
         If MsgBox("Are you sure you want to remove these users?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
 
+        ' Re-read the shared file first, as add does, so IDs written by other copies since this
+        ' list was loaded are not dropped; the selected names are then removed from it.
+        Dim Selected As New List(Of String)(lstUsers.SelectedItems.Cast(Of Object).Select(Function(Item) Item.ToString()))
+        ReadSharedIni()
+
         For i = lstUsers.Items.Count - 1 To 0 Step -1
-            If lstUsers.GetSelected(i) Then lstUsers.Items.RemoveAt(i)
+            If Selected.Contains(lstUsers.Items(i).ToString()) Then lstUsers.Items.RemoveAt(i)
         Next i
 
         WriteSharedIni()

@@ -144,12 +144,15 @@ Friend Class frmTasks
     End Sub
     
     ''' <summary>
-    ''' Closing is cancelled and the window only hidden, so this form instance and its list stay
-    ''' alive for the next show.
+    ''' A close by the user is cancelled and the window only hidden, so this form instance and its
+    ''' list stay alive for the next show. Other close reasons, such as an application exit or a
+    ''' shutdown, go through.
     ''' </summary>
     Private Sub frmTasks_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        HideForm()
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then
+            HideForm()
+            e.Cancel = True
+        End If
     End Sub
     
     Private Sub frmTasks_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

@@ -111,6 +111,10 @@ Public Class CalendarTests
                  Tasks.lst_tasks.SelectedItem = "Call Bob"
                  Tasks.cmd_delete.PerformClick()
                  Assert.Contains("<DETAILS>Buy bread</DETAILS>", File.ReadAllText(Path.Combine(DataPath, "tasklist.xml")))
+                 ' A user's close only hides the list; a shutdown closes it.
+                 Dim Closings = {CloseReason.UserClosing, CloseReason.WindowsShutDown}.Select(Function(Reason) New FormClosingEventArgs(Reason, False)).ToList()
+                 Closings.ForEach(Sub(Closing) Raise(Tasks, "OnFormClosing", Closing))
+                 Assert.Equal({True, False}, Closings.Select(Function(Closing) Closing.Cancel))
 
                  Dim Again As New frmTasks
                  Assert.Equal(1, Again.TaskCount)

@@ -87,6 +87,13 @@ Public Class EventFormTests
                                        Form.txtTime.Text = "9:30"
                                    End Sub, Messages))
                  Assert.Equal({"Please specify a time in the range of 00:00 to 23:59"}, Messages)
+                 Dim AfterMidnight = Saved(Sub(Form)
+                                               Form._chkDay_1.Checked = True
+                                               Form.chkTimed.Checked = True
+                                               Form.txtTime.Text = "00:10"
+                                               Form.txtMinutesWarning.Text = "30"
+                                           End Sub, Messages)
+                 Assert.Equal("23:40", Format(AfterMidnight.AlarmTime, "HH:mm"))
                  Assert.Null(Saved(Sub(Form) Form.TabControl1.SelectedIndex = eRecurrenceType.Daily, Messages))
                  Assert.Equal({"Please tick at least one day of the week"}, Messages)
                  Assert.Null(Saved(Sub(Form) Form.TabControl1.SelectedIndex = eRecurrenceType.RecurringWeekly, Messages))

@@ -83,23 +83,28 @@ Public Class SettingsTests
     <Fact>
     Public Sub SharedEventsReachTheUsersTheyAreSharedWithAndStayTheirOwners()
         OnUI(Sub()
-                 Dim SharedFolder As String = SharedFolderOf("ann", "bob")
+                 Dim SharedFolder As String = SharedFolderOf("ann", "bob", "carl")
                  StartOn(EventXml("1", "For all", Today.AddDays(1), "<SharedEvent>True</SharedEvent>") &
                          EventXml("2", "For bob", Today.AddDays(2), "<SharedEvent>True</SharedEvent><ShareWithSpecific>True</ShareWithSpecific><ShareNames>bob&#13;&#10;</ShareNames>") &
-                         EventXml("3", "For carl", Today.AddDays(3), "<SharedEvent>True</SharedEvent><ShareWithSpecific>True</ShareWithSpecific><ShareNames>carl&#13;&#10;</ShareNames>") &
+                         EventXml("3", "For carl", Today.AddDays(3), "<SharedEvent>True</SharedEvent><ShareWithSpecific>True</ShareWithSpecific><ShareNames>carl&#13;&#10;jimbob&#13;&#10;</ShareNames>") &
                          EventXml("4", "Private", Today.AddDays(4)), NetworkedFolder("ann", SharedFolder))
                  SaveDatabase()
                  Dim Published As String = File.ReadAllText(Path.Combine(SharedFolder, "Shared_ann.xml"))
                  Assert.Equal({True, True, True, False}, {"For all", "For bob", "For carl", "Private"}.Select(Function(Desc) Published.Contains(Desc)))
 
-                 Dim Main = ShowMainOn(Folder:=NetworkedFolder("bob", SharedFolder))
-                 Assert.Equal({"For all", "For bob"}, Rows(Main))
+                 ' Carl's event and bob's own share their codes with ann's events.
+                 File.WriteAllText(Path.Combine(SharedFolder, "Shared_carl.xml"), EventXml("1", "Carl's", Today.AddDays(5), "<Owner>carl</Owner><SharedEvent>True</SharedEvent>"))
+                 Dim Main = ShowMainOn(EventXml("2", "Bob's", Today.AddDays(6)), NetworkedFolder("bob", SharedFolder))
+                 Assert.Equal({"For all", "For bob", "Carl's", "Bob's"}, Rows(Main))
+                 Dim View As New frmMonthView
+                 View.LoadMonth(Today.Month, Today.Year, 0)
+                 Assert.EndsWith("(All Events)", View.Text)
                  Assert.Equal("S", SelectRow(Main, "For all").SubItems(7).Text)
                  Assert.Equal({"You can't edit a shared item belonging to someone else"}, WithDialogs(Sub() Main.tsbEdit.PerformClick()))
                  Assert.Equal({"You can't push a shared item belonging to someone else"}, WithDialogs(Sub() Main.tsbPush.PerformClick()))
                  Assert.Equal({"Are you sure you want to delete the selected event(s)?", "You can't delete events belonging to another user"},
                               WithDialogs(Sub() Main.tsbDelete.PerformClick()))
-                 Assert.Equal({"For all", "For bob"}, Rows(Main))
+                 Assert.Equal({"For all", "For bob", "Carl's", "Bob's"}, Rows(Main))
              End Sub)
     End Sub
 
