@@ -83,7 +83,7 @@ Public Class clsComponent
         Dim TodaysEvents As New Collection
         Dim UpcomingEvents As New Collection
         Dim objEvent As clsEvent
-        Dim colExpiredEvents As New Collection
+        Dim colAllEvents As New Collection
 
         ' Nothing is scanned or raised until settings are initialised.
         If Not Initialised Then Exit Sub
@@ -126,7 +126,7 @@ Public Class clsComponent
 
                     If CDiff >= 0 Then
                         If Not .ExpiredEvent Then
-                            colExpiredEvents.Add(objEvent)
+                            colAllEvents.Add(objEvent)
                         End If
                     End If
                 End If
@@ -153,9 +153,9 @@ Public Class clsComponent
                         If (CDiff > 0 And CDiff <= .DaysWarning) Then UpcomingEvents.Add(objEvent)
 
                         'Keep it simple - disregards the 'lapsed events' stuff
-                        'and only adds events which have not been unticked in Main form (colExpired)
+                        'and only adds events which have not been unticked in Main form (colAllEvents)
 
-                        If Not .ExpiredEvent Then colExpiredEvents.Add(objEvent)
+                        If Not .ExpiredEvent Then colAllEvents.Add(objEvent)
                     End If
                 End With
             Next
@@ -165,7 +165,7 @@ Public Class clsComponent
 
         RaiseEvent TodaysEvents(TodaysEvents)
         RaiseEvent UpcomingEvents(UpcomingEvents)
-        RaiseEvent AllEvents(colExpiredEvents)
+        RaiseEvent AllEvents(colAllEvents)
         Exit Sub
 
 OnErr:

@@ -86,10 +86,10 @@ Friend Class clsDbXml
     ''' clears collection first unless noclear = true
     ''' </summary>
     ''' <remarks>saving is handled by clsDatabase</remarks>
-    Public Sub LoadDB(ByVal vDBName As String, Optional ByVal NoClear As Boolean = False, Optional ByVal ReadOnly_Renamed As Boolean = False)
+    Public Sub LoadDB(ByVal vDBName As String, Optional ByVal NoClear As Boolean = False, Optional ByVal OpenReadOnly As Boolean = False)
         Dim cEvent As clsEvent
         Dim sFile As String
-        Dim vFilenames() As String
+        Dim vEventBlocks() As String
         Dim vEntry As Integer
         Dim LoadCheck As Boolean
         Dim vLayerIndex As Integer
@@ -123,7 +123,7 @@ Friend Class clsDbXml
 
         'events are in their own <event></event block
         'split by "</event>
-        vFilenames = Split(sFile, "</EVENT>")
+        vEventBlocks = Split(sFile, "</EVENT>")
 
         'read into this array of events
         'move the aray post events  into the shared events
@@ -132,13 +132,13 @@ Friend Class clsDbXml
         'which default owner to default events to (if original database was options)
         vDefaultOwner = cSettings.sGet("Owner", "Single")
 
-        For vEntry = 0 To UBound(vFilenames)
+        For vEntry = 0 To UBound(vEventBlocks)
             ' Skips the header and the text after the last closing tag, which contain no opening
             ' tag.
-            If InStr(1, vFilenames(vEntry), "<EVENT>", CompareMethod.Text) > 0 Then
+            If InStr(1, vEventBlocks(vEntry), "<EVENT>", CompareMethod.Text) > 0 Then
 
                 cEvent = New clsEvent
-                If cEvent.XMLToData(vFilenames(vEntry)) = True Then
+                If cEvent.XMLToData(vEventBlocks(vEntry)) = True Then
 
                     'if the DatabaseType is Options changed when loading
                     If cEvent.Owner = "Single" Then

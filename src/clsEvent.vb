@@ -254,7 +254,7 @@ Public Class clsEvent
     Private Function CalcDueDate(ByVal OnOrAfterThisDate As Date) As Date
         Dim WorkingDate As Date
         Dim FoundVal As Boolean
-        Dim dummy As Date
+        Dim CandidateDate As Date
 
         Try
             ' Every recalculation clears MailSent, even when the resulting due date is the
@@ -367,21 +367,21 @@ Public Class clsEvent
                         'Special monthly date activity
                         ' MonthNumber is optional
 
-                        dummy = OnOrAfterThisDate
+                        CandidateDate = OnOrAfterThisDate
 
                         Do
 
-                            dummy = DayCountDate(dummy)
+                            CandidateDate = DayCountDate(CandidateDate)
                             'Have we passed date in this month
                             If MonthNumber = eMonthNumbers.Any Then
                                 ' DayCountDate always works from the 1st of the month, so a
                                 ' match earlier in this month than the base date means moving
                                 ' on to next month.
-                                If dummy < OnOrAfterThisDate Then
+                                If CandidateDate < OnOrAfterThisDate Then
                                     'Next month
-                                    dummy = dummy.AddMonths(+1)
+                                    CandidateDate = CandidateDate.AddMonths(+1)
 
-                                    dummy = New Date(dummy.Year, dummy.Month, 1)
+                                    CandidateDate = New Date(CandidateDate.Year, CandidateDate.Month, 1)
                                     FoundVal = False
                                 Else
 
@@ -390,19 +390,19 @@ Public Class clsEvent
 
                             Else
                                 'Looking for specific month
-                                If dummy >= OnOrAfterThisDate And dummy.Month = MonthNumber Then
+                                If CandidateDate >= OnOrAfterThisDate And CandidateDate.Month = MonthNumber Then
                                     FoundVal = True
                                 Else
                                     ' Steps one month at a time until the month equals
                                     ' MonthNumber and the date is on or after the base date.
-                                    dummy = dummy.AddMonths(+1)    'Try this again but next month
+                                    CandidateDate = CandidateDate.AddMonths(+1)    'Try this again but next month
                                 End If
 
                             End If
 
                         Loop Until FoundVal
 
-                        WorkingDate = dummy
+                        WorkingDate = CandidateDate
 
                 End Select
 

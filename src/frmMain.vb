@@ -28,15 +28,15 @@ Partial Friend Class frmMain
 		' boxes. Also shows expires events in the secondary list box if
 		' necessary
 		
-		Static AllReadyRunning As Boolean
+		Static AlreadyRunning As Boolean
 		Dim CurrentItemNumber As Integer
 		
 		On Error GoTo ErrorHandler
 		
 		' This re-entry guard drops overlapping calls instead of queuing them. That matters
 		' because the DoEvents below can run timer ticks and clicks that call FillEvents again.
-		If AllReadyRunning Then Exit Sub
-		AllReadyRunning = True
+		If AlreadyRunning Then Exit Sub
+		AlreadyRunning = True
 		
 		If ShowSharedOnly Then
 			StatusStrip1.Items(0).Text = "Shared events"
@@ -88,7 +88,7 @@ Partial Friend Class frmMain
 		RaiseEvent Rescan()
 		' The guard is still set during DoEvents, so any refill requested from here is ignored.
 		System.Windows.Forms.Application.DoEvents()
-		AllReadyRunning = False
+		AlreadyRunning = False
 		
 		Exit Sub
 ErrorHandler: 
@@ -205,13 +205,13 @@ ErrorHandler:
 					' show "---" and count as 0 days.
 					sDaysLeft = Format(daysleft, "0000")
 				End If
-				Dim disppart2 As String = cDateSubs.FormatDayMonth(CStr(DueDate))
+				Dim sDayMonth As String = cDateSubs.FormatDayMonth(CStr(DueDate))
 				
 				Dim DispTitle As String = Replace(EventData.Desc, vbCr, " ")
 				DispTitle = Replace(DispTitle, vbLf, " ")
 				With ListEvents.Items.Add(sDaysLeft)
 					.SubItems.Add(Format(DueDate, "ddd"))
-					.SubItems.Add(disppart2)
+					.SubItems.Add(sDayMonth)
 					.SubItems.Add(Format(DueDate, "yyyy"))
 					If EventData.AlarmSet Then
 						.SubItems.Add(DispTitle & " (" & CStr(EventData.DueTime) & ")")
@@ -283,13 +283,13 @@ ErrorHandler:
 	
 	Private Sub tsmSetToCat_Click(ByVal Sender As Object, ByVal e As EventArgs)
 		
-		Dim ItemNumber As Integer
+		Dim CategoryNumber As Integer
 		Dim NewItemIDCode As String
 		Dim AffectedEvent As clsEvent
 		
 		On Error GoTo ErrorHandler
 		
-		ItemNumber = CInt(Sender.tag)
+		CategoryNumber = CInt(Sender.tag)
 		
 		For	Each z As ListViewItem In ListEvents.SelectedItems
 			' Only own rows ("" or "*") change category. Other users' rows and expired rows are
@@ -298,7 +298,7 @@ ErrorHandler:
 				NewItemIDCode = CStr(z.Tag)
 				AffectedEvent = DBEvents.ReadEvent(NewItemIDCode)
 				If Not AffectedEvent Is Nothing Then
-					AffectedEvent.Category = ItemNumber
+					AffectedEvent.Category = CategoryNumber
 					DBEvents.StoreRecord(AffectedEvent, False)
 				End If
 			End If
@@ -389,8 +389,8 @@ ErrorHandler:
 	Private Sub EditCategories()
 		On Error GoTo ErrorHandler
 		
-		Dim frmEVH As New frmEditCategories
-		frmEVH.ShowDialog()
+		Dim CategoriesDialog As New frmEditCategories
+		CategoriesDialog.ShowDialog()
 		Categories.LoadCategories()
 		LayersToForm()
 		FillCategories()
@@ -1065,7 +1065,7 @@ L0:
 		EditCategories()
 	End Sub
 	
-	Private Sub tsmRenameFilters_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmShowExpired.Click
+	Private Sub tsmShowExpired_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmShowExpired.Click
 		FillEvents(CurrentCategory)
 	End Sub
 	
@@ -1227,13 +1227,12 @@ ErrorHandler:
     End Sub
 
 	Private Sub SetupToolStrip()
-		' A value of True means text labels, despite the variable's name.
-		Dim UseIcons As Boolean = cSettings.sGet("UseTextLabels", False)
-		UseTextLabelsToolStripMenuItem.Checked = UseIcons
+		Dim UseTextLabels As Boolean = cSettings.sGet("UseTextLabels", False)
+		UseTextLabelsToolStripMenuItem.Checked = UseTextLabels
 		For	Each ThisItem As Object In ToolStrip1.Items
 			If TypeOf ThisItem Is ToolStripButton Then
 				Dim x As ToolStripButton = CType(ThisItem, ToolStripButton)
-				If UseIcons Then
+				If UseTextLabels Then
 					x.DisplayStyle = ToolStripItemDisplayStyle.Text
 				Else
 					x.DisplayStyle = ToolStripItemDisplayStyle.Image
@@ -1241,7 +1240,7 @@ ErrorHandler:
 			End If
 			If TypeOf ThisItem Is ToolStripDropDownButton Then
 				Dim x As ToolStripDropDownButton = CType(ThisItem, ToolStripDropDownButton)
-				If UseIcons Then
+				If UseTextLabels Then
 					x.DisplayStyle = ToolStripItemDisplayStyle.Text
 				Else
 					x.DisplayStyle = ToolStripItemDisplayStyle.Image
@@ -1251,7 +1250,7 @@ ErrorHandler:
 			' own test.
 			If TypeOf ThisItem Is ToolStripSplitButton Then
 				Dim y As ToolStripSplitButton = CType(ThisItem, ToolStripSplitButton)
-				If UseIcons Then
+				If UseTextLabels Then
 					y.DisplayStyle = ToolStripItemDisplayStyle.Text
 				Else
 					y.DisplayStyle = ToolStripItemDisplayStyle.Image

@@ -18,7 +18,7 @@ Friend Class frmMonthView
     Private lblDay() As Label
     Private calBox() As Label
 
-	Private Sub cmbLayers_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbCategories.SelectedIndexChanged
+	Private Sub cmbCategories_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbCategories.SelectedIndexChanged
         On Error GoTo ErrorHandler
         If SuppressLayerChange Then Exit Sub
 		LoadMonth(CurrentMonth, CurrentYear, cmbCategories.SelectedIndex)
@@ -94,7 +94,7 @@ ErrorHandler:
         Dim DateNext As Date
 
         Dim thisevent As clsEvent
-        Dim AllNoSql As New Collection
+        Dim AllEv As New Collection
         TableLayoutPanel1.SuspendLayout()
 
         Dim layer As Integer
@@ -105,11 +105,11 @@ ErrorHandler:
                 ' Collection keys must be unique, so an IDCode found in both the own and the
                 ' shared store throws here. That jumps to the outer Catch before ClearBoxes and
                 ' SetupBoxes run, leaving the grid and title as they were.
-                AllNoSql.Add(thisevent, thisevent.IDCode)
+                AllEv.Add(thisevent, thisevent.IDCode)
             Next
 
             For Each thisevent In modRMP.DBShared.AllEvents
-                AllNoSql.Add(thisevent, thisevent.IDCode)
+                AllEv.Add(thisevent, thisevent.IDCode)
             Next
 
             CurrentMonth = vMonth
@@ -134,7 +134,7 @@ ErrorHandler:
                 Me.Text = Me.Text & " (" & Trim(modRMP.Categories(layer)) & ")"
             End If
 
-            For Each thisevent In AllNoSql
+            For Each thisevent In AllEv
                 Try
                     ' Layer 0 shows every event and layer 21 the shared ones. Otherwise
                     ' SelectedIndex is compared directly with Category, which relies on items 1 to
@@ -507,8 +507,8 @@ ErrorHandler:
 
     Private Sub PrintEventList()
         Dim Report As New clsReportAsHtml("Calendar")
-        Dim FirstEv As Date
-        Dim LastDay As Integer
+        Dim ListDate As Date
+        Dim ListMonth As Integer
         Dim AllEv As New Collection
         Dim thisevent As clsEvent
         Dim gotone As Boolean
@@ -521,23 +521,22 @@ ErrorHandler:
                 AllEv.Add(thisevent, thisevent.IDCode)
             Next
 
-            FirstEv = DateSerial(CurrentYear, CurrentMonth, 1)
+            ListDate = DateSerial(CurrentYear, CurrentMonth, 1)
 
-            ' This holds the month number, not a day. The loop ends when the date moves into the
-            ' next month.
-            LastDay = Month(FirstEv)
+            ' The loop ends when the date moves into the next month.
+            ListMonth = Month(ListDate)
             gotone = False
             Report.AddCentered("<BR>")
-            Report.AddCentered("<h1>Event list for " & MonthName(Month(FirstEv), False) & " " & Format(FirstEv, "yyyy") & "</h1>")
+            Report.AddCentered("<h1>Event list for " & MonthName(Month(ListDate), False) & " " & Format(ListDate, "yyyy") & "</h1>")
             Report.AddCentered("<BR>")
             Report.SetTableBorder(1)
             Report.OpenTable("cellpadding=5")
             Do
                 For Each thisevent In AllEv
-                    If (thisevent.DueDate = FirstEv) Or (RecurringNextDue(thisevent, FirstEv) = FirstEv) Then
+                    If (thisevent.DueDate = ListDate) Or (RecurringNextDue(thisevent, ListDate) = ListDate) Then
                         Report.OpenRow("")
                         Report.OpenCell("")
-                        Report.AddText("<b>" & Format(FirstEv, "dddd, dd MMM") & "</b>", True)
+                        Report.AddText("<b>" & Format(ListDate, "dddd, dd MMM") & "</b>", True)
                         Report.CloseCell()
                         Report.OpenCell("")
                         If thisevent.SharedEvent Then Report.AddText("<font color='blue'>", True)
@@ -548,8 +547,8 @@ ErrorHandler:
                         gotone = True
                     End If
                 Next
-                FirstEv = FirstEv.AddDays(1)
-            Loop Until (Month(FirstEv) <> LastDay)
+                ListDate = ListDate.AddDays(1)
+            Loop Until (Month(ListDate) <> ListMonth)
 
             Report.CloseTable()
 

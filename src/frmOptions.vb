@@ -107,7 +107,7 @@ Err_Handler:
         ' With Resume Next, a failing step is logged and the remaining settings are still written.
         On Error GoTo Err_Handler
 
-        Dim NewOwner As String
+        Dim OldOwner As String
 
         If optNetworked.Checked Then
             txtSharedDBPath.Text = cFile.AddSlashIfMissing(txtSharedDBPath.Text)
@@ -141,11 +141,11 @@ Err_Handler:
             cSettings.sSet("Owner", "Single")
             modRMP.DBEvents.SetAllToSingleUser()
         Else
-            NewOwner = cSettings.sGet("Owner", "Single")
+            OldOwner = cSettings.sGet("Owner", "Single")
             ' Events still owned by the previous ID, then any owned by "Single", move to the new
             ' ID. The previous ID is read before Owner is overwritten below, so the Owner write
             ' must stay after these calls.
-            If NewOwner <> txtOwner.Text Then modRMP.DBEvents.RenameOwner(NewOwner, txtOwner.Text)
+            If OldOwner <> txtOwner.Text Then modRMP.DBEvents.RenameOwner(OldOwner, txtOwner.Text)
             modRMP.DBEvents.RenameOwner("Single", txtOwner.Text)
             cSettings.sSet("Owner", txtOwner.Text)
         End If

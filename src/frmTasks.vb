@@ -71,17 +71,17 @@ Friend Class frmTasks
     Private Sub cmd_change_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_change.Click
         On Error GoTo L0
     
-        Dim view_1 As String
+        Dim sCaption As String
         If lst_tasks.SelectedIndex = -1 Then
             MsgBox("Please select a task first")
             Exit Sub
         End If
         ' The list is sorted, so remove and re-add puts the changed text in its sorted place;
         ' Cancel or an empty entry keeps the old text.
-        view_1 = InputBox("", "Change Task", lst_tasks.Text)
-        If view_1 <> "" Then
+        sCaption = InputBox("", "Change Task", lst_tasks.Text)
+        If sCaption <> "" Then
             lst_tasks.Items.RemoveAt(lst_tasks.SelectedIndex)
-            lst_tasks.Items.Add(view_1)
+            lst_tasks.Items.Add(sCaption)
             SaveTasks()
         End If
         Exit Sub
