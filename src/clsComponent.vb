@@ -47,7 +47,7 @@ Public Class clsComponent
 
     Public ReadOnly Property DLLName As String
         Get
-            DLLName = System.Reflection.Assembly.GetExecutingAssembly.GetName.FullName.ToString
+            DLLName = System.Reflection.Assembly.GetExecutingAssembly.GetName.FullName
         End Get
     End Property
 
@@ -77,9 +77,6 @@ Public Class clsComponent
         Dim AddEmail As String
         Dim ProgOwner As String
         Dim CDiff As Integer
-        Dim MailCount As Integer
-        Dim UpcomingCount As Integer
-        Dim Expired As Integer
         Dim TodaysEvents As New Collection
         Dim UpcomingEvents As New Collection
         Dim objEvent As clsEvent
@@ -135,9 +132,6 @@ Public Class clsComponent
             End With
         Next
 
-        ' This is counted before shared events are added, so it covers only the user's own events.
-        MailCount = TodaysEvents.Count
-
         If cSettings.sGet("Networked", False) Then
             For Each objEvent In DBShared.AllEvents
                 With objEvent
@@ -160,8 +154,6 @@ Public Class clsComponent
                 End With
             Next
         End If
-
-        UpcomingCount = UpcomingEvents.Count
 
         RaiseEvent TodaysEvents(TodaysEvents)
         RaiseEvent UpcomingEvents(UpcomingEvents)

@@ -12,7 +12,6 @@ Friend Class clsDbXml
     Private mvarDBFilename As String
     Private DBFilenames As New clsCollection(Of String)
     Private DBFileDates As New clsCollection(Of String)
-    Private DBFile As Integer
 
     Public AllEvents As New Collection
 
@@ -351,7 +350,7 @@ UI_ErrorHandler:
         Randomize(DateAndTime.Timer)
         ' Rnd() is below 1, so this yields "000000" to "100000"; e.g. Rnd 0.12345 gives 12345.0,
         ' formatted "012345". The leading digit is therefore almost always 0.
-        RandomIDCode = CStr(Format(Rnd() * 100000, "000000"))
+        RandomIDCode = Format(Rnd() * 100000, "000000")
 
         Exit Function
 

@@ -417,16 +417,9 @@ Public Class clsEvent
         End Try
     End Function
     Private Function DayCountDate(ByVal vStartingDate As Date) As Date
-        Dim Procname As String
-
-        Procname = "DayCountDate"
-
         Dim i As Integer
         Dim k As Integer
         Dim m As Integer
-        Dim t As Double
-
-        t = DateAndTime.Timer
         Try
             With Me
 
@@ -447,7 +440,6 @@ Public Class clsEvent
                     m = Weekday(vStartingDate, FirstDayOfWeek.Sunday)                 'Set m as day of week 1(sunday) to 7 (Saturday)..Internal value is 1 (sunday) to 7 (Saturday)
                     k = 1
                     i = .Daynumber
-                    k = 1
                     Do While k <= i
 
                         Do While m <> .DayOfWeek

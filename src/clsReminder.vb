@@ -14,13 +14,6 @@ Friend Class clsReminder
     Private fReminderComingUp As frmReminder
     Private fReminderTimedAlarm As frmReminder
 
-    Private Const SWP_NOMOVE As Integer = &H2S
-    Private Const SWP_NOSIZE As Integer = &H1S
-    Private Const flags As Boolean = SWP_NOMOVE Or SWP_NOSIZE
-    Private Const HWND_TOPMOST As Integer = -1
-    Private Const HWND_NOTOPMOST As Integer = -2
-    Private Res As Integer
-
     Public Sub UpdateAllEvents()
         Dim AnyExpired As Boolean, AnyUpdated As Boolean
         Dim X As Integer
@@ -37,12 +30,12 @@ Friend Class clsReminder
                 If Expired(.DueDate, Nothing) Then
                     If .Recurring Then
                         'calculate next due date and update
-                        cLog.AddAction("Expired event updated to next occurence: " & CStr(.DueDate) & " " & .Desc)
+                        cLog.AddAction("Expired event updated to next occurence: " & .DueDate & " " & .Desc)
                         .CalcNextDueDate()
                         AnyUpdated = True
                     Else
                         'move event to expired database
-                        cLog.AddAction("Event moved to Expired database: " & CStr(.DueDate) & " " & .Desc)
+                        cLog.AddAction("Event moved to Expired database: " & .DueDate & " " & .Desc)
                         ' EventObject still holds the removed event, so it can be stored in the
                         ' expired database after it leaves AllEvents.
                         Call DBEvents.AllEvents.Remove(X)
@@ -77,7 +70,7 @@ ErrorHandler:
         '-------------------------------------------------------------------------------------------
         Dim DateDif As Integer
         Dim SomethingToShow As Boolean
-        Dim EventObject As New clsEvent
+        Dim EventObject As clsEvent
 
         On Error GoTo ErrorHandler
 
@@ -122,7 +115,6 @@ ErrorHandler:
             If EventObject.DueDate.Date.Equals(TodaysDate.Date) Then
                 ' Events that run a file are left out here. DisplayAlarms runs them instead.
                 If (Not EventObject.ExecFile) Then
-                    Dim code = EventObject.IDCode
                     fReminderToday.AddToList(EventObject)
                     If EventObject.PlayWav Then
                         fReminderToday.MakeNoise = True
@@ -150,7 +142,7 @@ ErrorHandler:
 
     Public Sub DisplayAlarms(ByRef Events As clsDbXml)
 
-        Dim EventObject As New clsEvent
+        Dim EventObject As clsEvent
         Dim FilesToRun As New Collection
         Dim AnyAlarmToday As Boolean
         Dim NowTime As String

@@ -13,8 +13,6 @@ Partial Friend Class frmMain
 	Private CurrentDay As Integer
 	Private CurrentCategory As Integer
 	Private ShowSharedOnly As Boolean
-	Private Const MinHeight As Integer = 5172
-	Private Const MinWidth As Integer = 7896
 	Public Event ShutDownRMP()
 	Public Event Rescan()
 	Public Event WindowClosed()
@@ -214,7 +212,7 @@ ErrorHandler:
 					.SubItems.Add(sDayMonth)
 					.SubItems.Add(Format(DueDate, "yyyy"))
 					If EventData.AlarmSet Then
-						.SubItems.Add(DispTitle & " (" & CStr(EventData.DueTime) & ")")
+						.SubItems.Add(DispTitle & " (" & EventData.DueTime & ")")
 					Else
 						.SubItems.Add(DispTitle)
 					End If
@@ -512,7 +510,7 @@ ErrorHandler:
 				Tasks.BringToFront()
 			End If
 		Catch ex As Exception
-			cLog.ShowMinorError((ex.Message), System.Reflection.MethodInfo.GetCurrentMethod)
+			cLog.ShowMinorError(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod)
 		End Try
 		
 	End Sub
@@ -614,7 +612,7 @@ ErrorHandler:
 		On Error GoTo ErrorHandler
 		If EditSelectedEvent(False) Then
 			' Unlike the toolbar Edit, a double-click edit also saves the settings file.
-			cSettings.SaveSettings((RMPVar.SettingsFile))
+			cSettings.SaveSettings(RMPVar.SettingsFile)
 			RedisplayEvents()
 		End If
 		Exit Sub
@@ -680,7 +678,7 @@ ErrorHandler:
 				AddHandler ThisButton.Click, AddressOf tsmSetToCat_Click
 			End If
 		Next ThisButton
-		cLog.AddAction("Setting index to " & CStr(0))
+		cLog.AddAction("Setting index to 0")
 		SuppressLayerChange = True
 		CurrentCategory = 0
 		SuppressLayerChange = False
@@ -1207,7 +1205,7 @@ ErrorHandler:
         ' Pending log actions are written out first so the file opened is up to date.
         cLog.WriteActionsToLog(vbCrLf)
 
-        cFile.RunFile((cLog.CurrentLogFilename))
+        cFile.RunFile(cLog.CurrentLogFilename)
     End Sub
 
     Private Sub CheckForBetaVersionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForBetaVersionToolStripMenuItem.Click

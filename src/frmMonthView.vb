@@ -326,14 +326,12 @@ ErrorHandler:
             Dim StartDay As Date
             Dim EndDay As Date
             Dim Checkday As Date
-            Dim Daysinmonth As Integer
             Dim FirstWkDay As Integer
             Dim i As Integer
             Dim j As Integer
             StartDay = DateSerial(CurrentYear, CurrentMonth, 1)
             EndDay = DateSerial(CurrentYear, CurrentMonth, System.DateTime.DaysInMonth(CurrentYear, CurrentMonth))
             Checkday = StartDay
-            Daysinmonth = System.DateTime.DaysInMonth(CurrentYear, CurrentMonth)
 
 
             Dim vEventCollection As New Collection
@@ -363,7 +361,6 @@ ErrorHandler:
             Report.CloseRow()
             Dim thisday As Integer
             thisday = 0
-            Checkday = StartDay
             Dim FirstDay As Boolean
             Dim thisdesc As String
             For j = 1 To 6
@@ -470,7 +467,7 @@ ErrorHandler:
                 idNum = idNum + 1
                 ' The date is written only on the first row of each day. Later events that day get
                 ' a blank cell.
-                Writtendate = "<b>" & Format(thisdate, "ddd") & " " & Format(vday, "") & "</b>"
+                Writtendate = "<b>" & Format(thisdate, "ddd") & " " & vday & "</b>"
 
                 For Each thisevent In AllEv
                     If (thisevent.DueDate = thisdate) Or (RecurringNextDue(thisevent, thisdate) = thisdate) Then
@@ -708,9 +705,7 @@ ErrorHandler:
         Try
             If cEvent.Recurring Then
                 Do Until thisdate >= AfterDate
-                    thisdate = AfterDate
-
-                    thisdate = cEvent.GetNextduedateAfter(thisdate)
+                    thisdate = cEvent.GetNextduedateAfter(AfterDate)
 
                     SafeCount = SafeCount + 1
                     If SafeCount > MaxRecurrences Then

@@ -209,14 +209,9 @@ Err_Handler:
     End Sub
 
     Private Sub frmOptions_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
-
-        ' Closing with the window button counts as Cancel. eventArgs.Cancel is put back unchanged,
-        ' so the form still closes.
-        If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then Abort = True
-
-        eventArgs.Cancel = Cancel
+        ' Closing with the window button counts as Cancel. The close is not cancelled, so the
+        ' form still closes.
+        If eventArgs.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then Abort = True
     End Sub
 
     Private Sub optNetworked_CheckedChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles optNetworked.CheckedChanged

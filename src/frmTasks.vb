@@ -128,12 +128,12 @@ Friend Class frmTasks
         ' The printer is stored only after the dialog returns OK.
         cSettings.sSet("TaskPrinter", PrintDialog1.PrinterSettings.PrinterName)
         sText.Append(ControlChars.CrLf)
-        sText.Append("Printed " & CStr(Now()))
+        sText.Append("Printed " & Now())
         sText.Append(ControlChars.CrLf)
         sText.Append(ControlChars.CrLf)
         For iIndex = 0 To lst_tasks.Items.Count - 1
             ' Numbers follow the sorted order, e.g. "1) Buy milk".
-            sText.Append(Format(iIndex + 1, "") & ") " & lst_tasks.Items.Item(iIndex).ToString() & ControlChars.CrLf)
+            sText.Append(iIndex + 1 & ") " & lst_tasks.Items.Item(iIndex).ToString() & ControlChars.CrLf)
         Next iIndex
         cPrinting.PrintText(PrintDocument1, sText.ToString)
         Call cSubs.NormalMouse()

@@ -9,7 +9,6 @@ Module modRMPSubs
 
     Private Const ModuleName As String = "modShared"
 
-    Private Reminder As New clsReminder
     Public MailAvailable As Boolean = False
 
 #End Region
@@ -83,7 +82,7 @@ SubError:
     Public Sub DeleteExpiredEvent(IDCode As String, WithSave As Boolean)
         On Error GoTo SubError
 
-        Dim clsReadEvent As New clsEvent
+        Dim clsReadEvent As clsEvent
         clsReadEvent = DBExpired.ReadEvent(IDCode)
         If clsReadEvent Is Nothing Then Exit Sub
         DBExpired.DeleteRecord(IDCode, WithSave)
@@ -102,7 +101,7 @@ SubError:
     Public Sub PushEvent(IDCode As String, ExpiredEvent As Boolean)
         On Error GoTo SubError
 
-        Dim thisEvent As New clsEvent
+        Dim thisEvent As clsEvent
         If ExpiredEvent Then
             thisEvent = DBExpired.ReadEvent(IDCode)
         Else
@@ -122,7 +121,6 @@ SubError:
         ' The expired copy is removed only after the live store is saved. If saving raises, the
         ' event stays in the expired list.
         DBExpired.DeleteRecord(IDCode, True)
-        thisEvent = Nothing
 
         Exit Sub
 SubError:
