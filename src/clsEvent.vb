@@ -465,12 +465,12 @@ Public Class clsEvent
 
                     'Find end date of this month
                     Do While Month(CalDate) <> Month(vStartingDate)
-                        CalDate = Date.FromOADate(CalDate.ToOADate - 1)
+                        CalDate = CalDate.AddDays(-1)
                     Loop
                     ' From the last day of the month, step back to the last date on the wanted
                     ' weekday.
                     Do While Weekday(CalDate, FirstDayOfWeek.Sunday) <> .DayOfWeek
-                        CalDate = Date.FromOADate(CalDate.ToOADate - 1)
+                        CalDate = CalDate.AddDays(-1)
                     Loop
 
                     DayCountDate = CalDate

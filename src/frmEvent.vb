@@ -213,7 +213,7 @@ errHand:
         lstMonths.SelectedIndex = 0
 
 
-        For i = 1 To 20
+        For i = FirstCat To LastCat
             cmbCategories.Items.Add(Categories(i))
         Next i
 

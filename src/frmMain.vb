@@ -144,9 +144,9 @@ ErrorHandler:
 				' listed from DBEvents. Without this check they would appear twice.
 				If Not cText.StringsEqual(ThisEvent.Owner, Owner) Then
 					If ThisEvent.SharedEvent Then
-						' Fix on the OADate truncates to midnight today. Shared events that are
-						' already past are rolled forward in memory before display, not saved.
-						If ThisEvent.DueDate < Date.FromOADate(Fix(Now.ToOADate)) Then
+						' Shared events that are already past are rolled forward in memory before
+						' display, not saved.
+						If ThisEvent.DueDate < TodaysDate() Then
 							ThisEvent.CalcNextDueDate()
 						End If
 						AddListItem(ThisEvent)
@@ -652,7 +652,7 @@ ErrorHandler:
 		
 		' There are always exactly 20 categories. Their numbers go in Tag, and 0 means "All",
 		' which only the show-only menu offers.
-		For LayerNumber = 1 To 20
+		For LayerNumber = FirstCat To LastCat
 			cLog.AddAction("Added " & Categories.Item(LayerNumber))
 			NewTool = New ToolStripMenuItem()
 			NewTool.Text = Categories.Item(LayerNumber)

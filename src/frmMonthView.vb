@@ -168,7 +168,7 @@ ErrorHandler:
                                 End If
 
 
-                                DateNext = RecurringNextDue(thisevent, Date.FromOADate(DateNext.ToOADate + 1))
+                                DateNext = RecurringNextDue(thisevent, DateNext.AddDays(1))
                             End While
 
                         Else
@@ -594,7 +594,7 @@ ErrorHandler:
             ' Index 0 means all events, 1 to 20 are category numbers, and 21 is the shared entry.
             ' LoadMonth depends on this order.
             cmbCategories.Items.Add("All items")
-            For i = 1 To 20
+            For i = FirstCat To LastCat
                 cmbCategories.Items.Add(Categories(i))
             Next i
             cmbCategories.Items.Add("Shared items")
