@@ -84,7 +84,6 @@ Friend Class clsDbXml
     ''' loads events into AllEvents collection from Xml file vDBname
     ''' clears collection first unless noclear = true
     ''' </summary>
-    ''' <remarks>saving is handled by clsDatabase</remarks>
     Public Sub LoadDB(ByVal vDBName As String, Optional ByVal NoClear As Boolean = False, Optional ByVal OpenReadOnly As Boolean = False)
         Dim cEvent As clsEvent
         Dim sFile As String
@@ -99,11 +98,9 @@ Friend Class clsDbXml
         ' never stops the rest of the file from loading.
         On Error GoTo UI_ErrorHandler
 
-        'Xml Load removed from clsDatabase and added here.
-        '~~~> StoredFileDate. Used below in DatabaseChanged():
+        ' StoredFileDate is used in DatabaseChanged().
         StoredFileDate = cFile.FileDate(vDBName)
 
-        'moved from clsDatabase.LoadEvents()
         mvarDBFilename = vDBName
 
         'this should only ever be called once(ish) in multimode (when paths begin to get different), 
@@ -371,7 +368,7 @@ UI_ErrorHandler:
         If ForceNewId = True Or cEvent.IDCode = "" Then
             cEvent.IDCode = NewIDCode()
         Else
-            'this is not quite so simple as replacing the old event - code now in clsDb.storeevent()
+            ' An event already stored under this code is replaced.
             DeleteEvent(cEvent.IDCode, False)
         End If
 

@@ -4,7 +4,7 @@ Imports LibSpacejockWin.Globals
 Imports System.IO
 
 Module modFunctions
-    Const Modulename As String = "modFilenames"
+    Const Modulename As String = "modFunctions"
 
     ''' <summary>
     ''' Falls back to alarm.wav in the program folder when the stored file is missing, and saves

@@ -1,5 +1,5 @@
 Public Module modRMP2Constants
-    Const Modulename As String = "modConstants"
+    Const Modulename As String = "modRMP2Constants"
     Public Const MainWindowTitle As String = "Remind Me Please 2 - Bluefield Apps"
 
     Public Const rmpFileNotFoundError As Integer = 13000

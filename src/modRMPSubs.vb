@@ -7,7 +7,7 @@ Module modRMPSubs
 
 #Region "Module-level declarations"
 
-    Private Const ModuleName As String = "modShared"
+    Private Const ModuleName As String = "modRMPSubs"
 
     Public MailAvailable As Boolean = False
 
