@@ -282,7 +282,7 @@ ErrorHandler:
 	Private Sub tsmSetToCat_Click(ByVal Sender As Object, ByVal e As EventArgs)
 		
 		Dim CategoryNumber As Integer
-		Dim NewItemIDCode As String
+		Dim SelectedIDCode As String
 		Dim AffectedEvent As clsEvent
 		
 		On Error GoTo ErrorHandler
@@ -293,8 +293,8 @@ ErrorHandler:
 			' Only own rows ("" or "*") change category. Other users' rows and expired rows are
 			' passed over.
 			If z.SubItems(7).Text = "" Or z.SubItems(7).Text = "*" Then
-				NewItemIDCode = CStr(z.Tag)
-				AffectedEvent = DBEvents.ReadEvent(NewItemIDCode)
+				SelectedIDCode = CStr(z.Tag)
+				AffectedEvent = DBEvents.ReadEvent(SelectedIDCode)
 				If Not AffectedEvent Is Nothing Then
 					AffectedEvent.Category = CategoryNumber
 					DBEvents.StoreRecord(AffectedEvent, False)
@@ -693,8 +693,8 @@ ErrorHandler:
 	
 	Public Sub mnuFind_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FindToolStripMenuItem.Click, FindNextToolStripMenuItem.Click
 		Dim FindFirst As Integer
-		Dim starti As Integer
-		Dim OtherKey As Integer
+		Dim StartIndex As Integer
+		Dim RowIndex As Integer
 		
 		On Error GoTo ErrorHandler
 		
@@ -711,22 +711,22 @@ ErrorHandler:
 		If PrevSearch = "" Then Exit Sub
 		ListEvents.Items(ListEvents.FocusedItem.Index).Selected = False
 		If FindFirst = 0 Then
-			starti = 0
+			StartIndex = 0
 		Else
 			' Find Next starts just after the focused row and stops at the end without wrapping
 			' round. Rows it passes are deselected.
-			starti = ListEvents.FocusedItem.Index + 1
+			StartIndex = ListEvents.FocusedItem.Index + 1
 		End If
-		For OtherKey = starti To ListEvents.Items.Count - 1
-			ListEvents.Items(OtherKey).Selected = False
+		For RowIndex = StartIndex To ListEvents.Items.Count - 1
+			ListEvents.Items(RowIndex).Selected = False
 			' Only the event column (sub-item 4) is searched, without regard to case.
-			If InStr(1, ListEvents.Items(OtherKey).SubItems(4).Text, PrevSearch, CompareMethod.Text) > 0 Then
-				ListEvents.Items(OtherKey).Selected = True
-				ListEvents.FocusedItem = ListEvents.Items(OtherKey)
+			If InStr(1, ListEvents.Items(RowIndex).SubItems(4).Text, PrevSearch, CompareMethod.Text) > 0 Then
+				ListEvents.Items(RowIndex).Selected = True
+				ListEvents.FocusedItem = ListEvents.Items(RowIndex)
 				ListEvents.FocusedItem.EnsureVisible()
 				Exit Sub
 			End If
-		Next OtherKey
+		Next RowIndex
 		Exit Sub
 ErrorHandler: 
 		cLog.AddAction(Err.Description, System.Reflection.MethodInfo.GetCurrentMethod)
